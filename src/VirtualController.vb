@@ -6,6 +6,10 @@ Imports System.Drawing
 ''' </summary>
 Public NotInheritable Class VirtualController
     Implements IController
+    Public Sub New(ByVal parent As Form)
+        m_parent = parent
+    End Sub
+
     Public Function GetLeftStickPos() As PointF Implements IController.GetLeftStickPos
         Return m_leftStickPos
     End Function

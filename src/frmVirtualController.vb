@@ -85,8 +85,19 @@ Public Class frmVirtualController
         End With
     End Sub
 
+    ''' <summary>
+    ''' Moves the virtual screen's cursor by pt (-1..1 on each axis) times the speed of the real
+    ''' one, kept inside the screen.
+    ''' </summary>
+    Public Function VirtMoveMouse(ByVal pt As PointF) As Boolean
+        m_mousePos.X = Math.Max(0, Math.Min(picVirtualScreen.ClientSize.Width, m_mousePos.X + pt.X * SimulateInput.MouseSpeed))
+        m_mousePos.Y = Math.Max(0, Math.Min(picVirtualScreen.ClientSize.Height, m_mousePos.Y + pt.Y * SimulateInput.MouseSpeed))
+        picVirtualScreen.Refresh()
+        Return True
+    End Function
+
 #Region " Upcalls  "
-    Private m_controller As VirtualController
+    Private m_controller As New VirtualController(Me)
     Private m_mousePos As PointF
     Private m_leftButton As Boolean
     Private m_rightButton As Boolean

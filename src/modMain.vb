@@ -12,7 +12,7 @@ Module modMain
             itx.CreateController()
         Next
 
-        Dim frm As New Form1()
+        Dim frm As New frmSettings()
         frm.ShowDialog()
         Application.Run(frm)
         frm.Dispose() ''  After application closes, dispose the form object
