@@ -11,11 +11,18 @@ Public NotInheritable Class Xbox360Controller
         m_index = controllerIndex
     End Sub
     Public Function GetLeftStickPos() As PointF Implements IController.GetLeftStickPos
-        Return New PointF()
+        Return ToStickPos(GamePad.GetState(m_index).ThumbSticks.Left)
     End Function
 
     Public Function GetRightStickPos() As PointF Implements IController.GetRightStickPos
-        Return New PointF()
+        Return ToStickPos(GamePad.GetState(m_index).ThumbSticks.Right)
+    End Function
+
+    ''' <summary>
+    ''' XNA's sticks are -1..1 with Y up; controller positions are 0..1 with Y down.
+    ''' </summary>
+    Private Shared Function ToStickPos(ByVal stick As Vector2) As PointF
+        Return New PointF((stick.X + 1) / 2, (1 - stick.Y) / 2)
     End Function
 
     ''' <summary>

@@ -78,6 +78,8 @@ Public Class frmSettings
                 m_outputDev = out
                 out.Parent = CType(m_controller, VirtualController).Parent
                 out = Nothing
+            Else
+                m_outputDev = New StandardControlOutput
             End If
         End If
     End Sub
