@@ -13,7 +13,6 @@ Module modMain
         Next
 
         Dim frm As New frmSettings()
-        frm.ShowDialog()
         Application.Run(frm)
         frm.Dispose() ''  After application closes, dispose the form object
     End Sub

@@ -3,7 +3,7 @@ Public Class StartTests
     Sub StartShowsABoxPerFactoryThenTheVirtualWindowAndSettings()
         PlugPads("Two 0 0 0 0")
         Dim virtualWindowsAtEachBox As New List(Of Integer)
-        Dim settingsShown As Boolean = False
+        Dim settingsShows As Integer = 0
         Dim virtualWindows As New List(Of frmVirtualController)
         Dim watcher As New Timer With {.Interval = 50, .Enabled = True}
         AddHandler watcher.Tick,
@@ -12,7 +12,7 @@ Public Class StartTests
                     If TypeOf shown Is frmVirtualController Then
                         If Not virtualWindows.Contains(shown) Then virtualWindows.Add(shown)
                     ElseIf TypeOf shown Is frmSettings Then
-                        If shown.Visible Then settingsShown = True : shown.Close()
+                        If shown.Visible Then settingsShows += 1 : shown.Close()
                     Else
                         virtualWindowsAtEachBox.Add(virtualWindows.Count)
                         shown.Close()
@@ -24,7 +24,7 @@ Public Class StartTests
         watcher.Dispose()
 
         Assert.Equal(New Integer() {0, 1}, virtualWindowsAtEachBox)
-        Assert.True(settingsShown)
+        Assert.Equal(1, settingsShows)
         Dim window As frmVirtualController = Assert.Single(virtualWindows)
         window.Controller.Dispose()
     End Sub
