@@ -30,7 +30,7 @@ Public NotInheritable Class VirtualController
     ''' Always connected, so the settings window's disconnect handling never fires for this
     ''' controller.
     ''' </summary>
-    Public Overloads Function IsConnected() As Boolean Implements IController.IsConnected
+    Public Function IsConnected() As Boolean Implements IController.IsConnected
         Return True
     End Function
 

@@ -4,7 +4,7 @@ Public Class VirtualControllerFactory
     ''' Every call opens a new virtual controller window and returns the controller that window
     ''' holds.
     ''' </summary>
-    Public Overloads Function CreateController() As IController Implements IControllerFactory.CreateController
+    Public Function CreateController() As IController Implements IControllerFactory.CreateController
         Dim form As New frmVirtualController()
         form.Show()
         Return form.Controller

@@ -29,7 +29,7 @@ Public NotInheritable Class Xbox360Controller
     ''' Polled on every call, so unplugging shows up on the next check. The settings timer relies on
     ''' this to detect a disconnect.
     ''' </summary>
-    Public Overloads Function IsConnected() As Boolean Implements IController.IsConnected
+    Public Function IsConnected() As Boolean Implements IController.IsConnected
         Return GamePad.GetState(m_index).IsConnected
     End Function
 

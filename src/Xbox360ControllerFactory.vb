@@ -11,7 +11,7 @@ Public Class Xbox360ControllerFactory
         m_index = controllerIndex
     End Sub
 
-    Public Overloads Function CreateController() As IController Implements IControllerFactory.CreateController
+    Public Function CreateController() As IController Implements IControllerFactory.CreateController
         Return New Xbox360Controller(m_index)
     End Function
 

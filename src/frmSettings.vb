@@ -46,7 +46,7 @@ Public Class frmSettings
                 Dim pt As PointF = m_controller.GetLeftStickPos
                 ' Maps stick range 0..1 to -1..1 around the centre: 0 gives -1, 0.5 gives 0, 1
                 ' gives 1.
-                pt = New PointF(CSng((pt.X * 2) - 1), CSng((pt.Y * 2) - 1))
+                pt = New PointF((pt.X * 2) - 1, (pt.Y * 2) - 1)
                 m_outputDev.MoveMouse(pt)
             Else
                 '' Show the form if the controller has suddenly been disconnected
@@ -77,7 +77,6 @@ Public Class frmSettings
                 Dim out As New VirtualControlOutput
                 m_outputDev = out
                 out.Parent = CType(m_controller, VirtualController).Parent
-                out = Nothing
             Else
                 m_outputDev = New StandardControlOutput
             End If

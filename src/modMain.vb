@@ -8,7 +8,7 @@ Module modMain
         For Each itx As IControllerFactory In New ControllerFactoryEnumerable
             ' Shows each factory's description, then creates its controller; for the virtual
             ' factory this opens its window.
-            MessageBox.Show((itx.Description))
+            MessageBox.Show(itx.Description)
             itx.CreateController()
         Next
 
